@@ -89,7 +89,8 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Closes only units flagged 0, passing the slot minus its block offset as the unit number.
+    ''' Closes only units flagged 0, passing the slot minus its block offset as the unit number, and
+    ''' marks them not opened with a new hidden panel, so they can be opened again.
     ''' </summary>
     Private Sub CLOSEbtn_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CLOSEbtn.Click
 
@@ -98,21 +99,24 @@ Public Class Form1
         For i = 0 To 15
             If devset(i) = 0 Then
                 Tusbins16i_Device_Close(i)
-                ins16iform(i) = Nothing
+                devset(i) = 99
+                ins16iform(i) = New INS16I
             End If
         Next
 
         For i = 16 To 31
             If devset(i) = 0 Then
                 Tusbins16o_Device_Close(i - 16)
-                ins16oform(i - 16) = Nothing
+                devset(i) = 99
+                ins16oform(i - 16) = New INS16O
             End If
         Next
 
         For i = 32 To 47
             If devset(i) = 0 Then
                 Tusbins88_Device_Close(i - 32)
-                ins88form(i - 32) = Nothing
+                devset(i) = 99
+                ins88form(i - 32) = New INS88
             End If
         Next
 

@@ -112,10 +112,7 @@ Public Class PanelTests
         Assert.Equal(Failed, Click(Panel(Of INS16I).READbtn))
         Assert.Equal(Failed, Click(Panel(Of INS16O).WRITEbtn, "1"))
         Assert.Equal(Failed, Click(Panel(Of INS88).READbtn))
-        Dim again As New Form1
-        again.Show()
-        again.IDNUM.SelectedIndex = 5
-        Assert.Empty(Click(again.OPEN88))
+        Assert.Empty(Click(Start.OPEN88))
     End Sub
 
     <Fact>
