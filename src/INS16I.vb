@@ -11,19 +11,21 @@ Public Class INS16I
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim vstr As String, Dat As Integer, Time As Byte
+        Dim vstr As String, Dat As Integer, Time As Integer
 
         ' Cancel returns an empty string, so a blank entry does nothing.
         vstr = InputBox("エッジの立上り、立下りを入力してください" & vbCrLf & "ビットイメージ(HEX)", "EdgeSet", "0")
         If vstr.Length > 0 Then
-            Dat = CInt("&h" & vstr)
-            If Dat >= 0 And Dat <= &HFFFF Then
+            If Integer.TryParse(vstr, Globalization.NumberStyles.HexNumber, Nothing, Dat) And Dat >= 0 And Dat <= &HFFFF Then
                 vstr = InputBox("エッジの検出タイミングを入力してください" & vbCrLf & "00～FF  [設定値 + 1]mS", "EdgeSet", "0")
                 If vstr.Length > 0 Then
-                    Time = CByte("&h" & vstr)
-                    If Tusbins16i_EdgeSet(ID16i, Dat, Time) Then
-                        MsgBox("DLL関数の実行に失敗しました。デバイスをクローズします。")
-                        Tusbins16i_Device_Close(ID16i)
+                    If Integer.TryParse(vstr, Globalization.NumberStyles.HexNumber, Nothing, Time) And Time >= 0 And Time <= 255 Then
+                        If Tusbins16i_EdgeSet(ID16i, Dat, Time) Then
+                            MsgBox("DLL関数の実行に失敗しました。デバイスをクローズします。")
+                            Tusbins16i_Device_Close(ID16i)
+                        End If
+                    Else
+                        MsgBox("データの範囲は0～FF(HEX)です。")
                     End If
                 End If
             Else

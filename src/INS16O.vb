@@ -16,8 +16,7 @@ Public Class INS16O
         ' Cancel returns an empty string, so a blank entry does nothing.
         vstr = InputBox("出力値を入力してください(HEX)", "Data Write", "0")
         If vstr.Length > 0 Then
-            Dat = CInt("&h" & vstr)
-            If Dat >= 0 And Dat <= &HFFFF Then
+            If Integer.TryParse(vstr, Globalization.NumberStyles.HexNumber, Nothing, Dat) And Dat >= 0 And Dat <= &HFFFF Then
                 If Tusbins16o_Write(ID16o, Dat) Then
                     MsgBox("DLL関数の実行に失敗しました。デバイスをクローズします。")
                     Tusbins16o_Device_Close(ID16o)

@@ -66,6 +66,7 @@ Public Class PanelTests
         Assert.Empty(Click(Start.OPEN16I))
         Assert.Equal("A", Panel(Of INS16I).Label3.Text)
         Assert.Equal({"入力値は 1234(HEX) です"}, Click(Panel(Of INS16I).READbtn))
+        Assert.Equal({"データの範囲は0～FF(HEX)です。"}, Click(Panel(Of INS16I).Button1, "FF00", "100"))
         Assert.Empty(Click(Panel(Of INS16I).Button1, "FF00", "0"))
         ' 12 -> 03 rises at bit 8 and 34 -> 25 falls at bit 4; bit 12 falls and bit 0 rises unwatched.
         File.WriteAllText(Path.Combine(Pins, "ins16i-A"), "0325")
@@ -79,6 +80,7 @@ Public Class PanelTests
         Assert.Empty(Click(Start.OPEN16O))
         Assert.Empty(Click(Panel(Of INS16O).WRITEbtn, "BEEF"))
         Assert.Equal({"データの範囲は0～FFFF(HEX)です。"}, Click(Panel(Of INS16O).WRITEbtn, "10000"))
+        Assert.Equal({"データの範囲は0～FFFF(HEX)です。"}, Click(Panel(Of INS16O).WRITEbtn, "G"))
         Assert.Empty(Click(Panel(Of INS16O).WRITEbtn, ""))
         Assert.Equal("BEEF", File.ReadAllText(Path.Combine(Pins, "ins16o-2")).Trim())
     End Sub
@@ -88,7 +90,9 @@ Public Class PanelTests
         Start.IDNUM.SelectedIndex = 3
         Assert.Empty(Click(Start.OPEN88))
         Assert.Empty(Click(Panel(Of INS88).WRITEbtn, "A5"))
+        Assert.Equal({"データの範囲は0～FF(HEX)です。"}, Click(Panel(Of INS88).WRITEbtn, "100"))
         Assert.Equal({"入力値は A5(HEX) です"}, Click(Panel(Of INS88).READbtn))
+        Assert.Equal({"データの範囲は0～FF(HEX)です。"}, Click(Panel(Of INS88).Button1, "G"))
         Assert.Empty(Click(Panel(Of INS88).Button1, "F0", "0"))
         ' A5 -> 5A: bits 4 and 6 rise, bits 0 and 2 fall.
         Assert.Empty(Click(Panel(Of INS88).WRITEbtn, "5A"))
