@@ -13,7 +13,7 @@
 enum { INS16I, INS16O, INS88 };
 static const char *kind[] = { "ins16i", "ins16o", "ins88" };
 
-static struct unit { int open, edge, time, ref; } units[3][16];
+static struct unit { int open, edge, ref; } units[3][16];
 
 static struct unit *opened(int k, short id)
 {
@@ -70,12 +70,11 @@ static short edge_set(int k, short id, int dat, unsigned char time)
     int now;
     if (!u || read_pins(k, id, &now)) return 6;
     u->edge = dat;
-    u->time = time;
     u->ref = now;
     return 0;
 }
 
-/* an edge bit 1 reports a rising pin, 0 a falling one */
+/* the detection time is taken and not modelled; an edge bit 1 reports a rising pin, 0 a falling one */
 static short edge_read(int k, short id, int *dat)
 {
     struct unit *u = opened(k, id);
