@@ -64,7 +64,7 @@ static short write_pins(int k, short id, int dat)
     return 0;
 }
 
-static short edge_set(int k, short id, int dat, unsigned char time)
+static short edge_set(int k, short id, int dat)
 {
     struct unit *u = opened(k, id);
     int now;
@@ -92,7 +92,7 @@ short Tusbins16o_Write(short id, int dat) { return write_pins(INS16O, id, dat); 
 short Tusbins16i_Device_Open(short id) { return device_open(INS16I, id); }
 void Tusbins16i_Device_Close(short id) { device_close(INS16I, id); }
 short Tusbins16i_Read(short id, int *dat) { return read_pins(INS16I, id, dat); }
-short Tusbins16i_EdgeSet(short id, int dat, unsigned char time) { return edge_set(INS16I, id, dat, time); }
+short Tusbins16i_EdgeSet(short id, int dat, unsigned char time) { return edge_set(INS16I, id, dat); }
 short Tusbins16i_EdgeRead(short id, int *dat) { return edge_read(INS16I, id, dat); }
 
 short Tusbins88_Device_Open(short id) { return device_open(INS88, id); }
@@ -105,7 +105,7 @@ short Tusbins88_Read(short id, unsigned char *dat)
     if (!rtn) *dat = (unsigned char)v;
     return rtn;
 }
-short Tusbins88_EdgeSet(short id, unsigned char dat, unsigned char time) { return edge_set(INS88, id, dat, time); }
+short Tusbins88_EdgeSet(short id, unsigned char dat, unsigned char time) { return edge_set(INS88, id, dat); }
 short Tusbins88_EdgeRead(short id, unsigned char *dat)
 {
     int v;
